@@ -53,7 +53,7 @@ Public Class Form1
                 MainPic1.ImageLocation = PathBox1.Text
                 MainPic1.Load()
                 Return True
-            Catch ex As ArgumentException
+            Catch ex As Exception When TypeOf ex Is ArgumentException OrElse TypeOf ex Is OutOfMemoryException
                 MsgBox("イメージファイルを指定して下さい。", MsgBoxStyle.Critical, "Error")
                 PathBox1.Text = ""
                 Return False
@@ -158,7 +158,7 @@ Public Class Form1
 
     Private Sub BackgroundWorker_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker.RunWorkerCompleted
         Me.Cursor = Cursors.Default
-        If e.Result = 0 Then
+        If e.Result.Equals(0) Then
             R1.Text = Form1.dats.r
             G1.Text = Form1.dats.g
             B1.Text = Form1.dats.b
