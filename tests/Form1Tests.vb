@@ -2,6 +2,12 @@ Public Class Form1Tests
     ' In each row, red 255 + 0 + 1 = 256 and green 10 + 0 + 0 = 10 over three pixels: 85 and 3 after the floor, "03" after the pad.
     Private Shared ReadOnly Pixels As Color() = {Color.FromArgb(255, 10, 0), Color.Black, Color.FromArgb(1, 0, 0)}
 
+    Private Shared Function SaveNotImage() As String
+        Dim path = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(path, "not an image")
+        Return path
+    End Function
+
     <Fact>
     Public Sub CalculateShowsFlooredAverageAndPaddedCode()
         Using d As New FormDriver()
@@ -16,8 +22,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub CalculateRejectsMissingPathAndNonImageWithoutStarting()
-        Dim notImage = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(notImage, "not an image")
+        Dim notImage = SaveNotImage()
         Using d As New FormDriver()
             d.Form.PathBox1.Text = notImage & ".gone"
             d.Form.GoRun1.PerformClick()
@@ -59,8 +64,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub DropOfNonImageFileShowsErrorAndClearsPath()
-        Dim notImage = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(notImage, "not an image")
+        Dim notImage = SaveNotImage()
         Using d As New FormDriver()
             d.Raise("OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {notImage}), 0, 0, 0, DragDropEffects.All, DragDropEffects.Copy))
             Assert.Equal({"イメージファイルを指定して下さい。"}, d.Messages)
