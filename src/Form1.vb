@@ -70,8 +70,8 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
-        ' Only the first dropped file is used.
-        If set_path(e.Data.GetData(DataFormats.FileDrop)(0)) Then
+        ' Only the first dropped file is used. A drop while a calculation runs is ignored.
+        If Not BackgroundWorker.IsBusy AndAlso set_path(e.Data.GetData(DataFormats.FileDrop)(0)) Then
             PicAB(PathBox1.Text)
         End If
     End Sub

@@ -54,6 +54,12 @@ Public Class Form1Tests
             Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {path}), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
             d.Raise("OnDragEnter", drop)
             Assert.Equal(DragDropEffects.Copy, drop.Effect)
+            ' A drop while a calculation runs is ignored, and that calculation ends as usual.
+            d.Form.PathBox1.Text = FormDriver.SaveImage(Color.White)
+            d.Form.GoRun1.PerformClick()
+            d.Raise("OnDragDrop", drop)
+            d.WaitUntilIdle()
+            Assert.Equal("#FFFFFF", d.Form.code.Text)
             d.Raise("OnDragDrop", drop)
             d.WaitUntilIdle()
             Assert.Equal(path, d.Form.PathBox1.Text)
