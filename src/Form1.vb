@@ -18,10 +18,9 @@ Public Class Form1
 
     Private Sub GoRun1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoRun1.Click
         Call Me.PicAB(PathBox1.Text)
-        Return
     End Sub
 
-    Private Overloads Sub PicAB(ByVal Pic As String)
+    Private Sub PicAB(ByVal Pic As String)
         If Not System.IO.File.Exists(Pic) Then
             MsgBox("パスが無効です。", MsgBoxStyle.Critical, "Error")
             Return
@@ -44,7 +43,7 @@ Public Class Form1
         BackgroundWorker.RunWorkerAsync()
     End Sub
 
-    Private Overloads Function set_path(ByVal path As String) As Boolean
+    Private Function set_path(ByVal path As String) As Boolean
 
         If System.IO.File.Exists(path) Then
             PathBox1.Text = path
@@ -131,17 +130,17 @@ Public Class Form1
 
             ' Hex adds no leading zero, so single digits are padded, e.g. 10 → "A" → "0A".
             ' Averages never exceed 255, so two digits always suffice.
-            kR = CStr(Hex(pR))
+            kR = Hex(pR)
             If Len(kR) = 1 Then
                 kR = "0" & kR
             End If
 
-            kG = CStr(Hex(pG))
+            kG = Hex(pG)
             If Len(kG) = 1 Then
                 kG = "0" & kG
             End If
 
-            kB = CStr(Hex(pB))
+            kB = Hex(pB)
             If Len(kB) = 1 Then
                 kB = "0" & kB
             End If
@@ -162,7 +161,7 @@ Public Class Form1
             R1.Text = Form1.dats.r
             G1.Text = Form1.dats.g
             B1.Text = Form1.dats.b
-            code.Text = (Form1.dats.code)
+            code.Text = Form1.dats.code
             ColorPic1.BackColor = Color.FromArgb(R1.Text, G1.Text, B1.Text)
         Else
             MsgBox("不明なエラーが発生しました。" & vbNewLine & e.Result, MsgBoxStyle.Critical, "Error")
