@@ -23,7 +23,7 @@ Partial Class Form1
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
-        Me.Take1 = New System.Windows.Forms.GroupBox()
+        Me.AverageGroup1 = New System.Windows.Forms.GroupBox()
         Me.Label12 = New System.Windows.Forms.Label()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Label10 = New System.Windows.Forms.Label()
@@ -47,40 +47,40 @@ Partial Class Form1
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.OpenFileDialog = New System.Windows.Forms.OpenFileDialog()
         Me.BackgroundWorker = New System.ComponentModel.BackgroundWorker()
-        Me.Take1.SuspendLayout()
+        Me.AverageGroup1.SuspendLayout()
         CType(Me.ColorPic1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.MainPic1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.StatusStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
-        'Take1
+        'AverageGroup1
         '
-        Me.Take1.Controls.Add(Me.Label12)
-        Me.Take1.Controls.Add(Me.Button1)
-        Me.Take1.Controls.Add(Me.Label10)
-        Me.Take1.Controls.Add(Me.code)
-        Me.Take1.Controls.Add(Me.Label6)
-        Me.Take1.Controls.Add(Me.Label5)
-        Me.Take1.Controls.Add(Me.ColorPic1)
-        Me.Take1.Controls.Add(Me.B1)
-        Me.Take1.Controls.Add(Me.G1)
-        Me.Take1.Controls.Add(Me.R1)
-        Me.Take1.Controls.Add(Me.Label4)
-        Me.Take1.Controls.Add(Me.Label3)
-        Me.Take1.Controls.Add(Me.Label2)
-        Me.Take1.Controls.Add(Me.GoRun1)
-        Me.Take1.Controls.Add(Me.FileOpen1)
-        Me.Take1.Controls.Add(Me.PathBox1)
-        Me.Take1.Controls.Add(Me.Label1)
-        Me.Take1.Controls.Add(Me.MainPic1)
-        Me.Take1.Location = New System.Drawing.Point(9, 5)
-        Me.Take1.Margin = New System.Windows.Forms.Padding(2)
-        Me.Take1.Name = "Take1"
-        Me.Take1.Padding = New System.Windows.Forms.Padding(2)
-        Me.Take1.Size = New System.Drawing.Size(342, 191)
-        Me.Take1.TabIndex = 0
-        Me.Take1.TabStop = False
-        Me.Take1.Text = "平均計算"
+        Me.AverageGroup1.Controls.Add(Me.Label12)
+        Me.AverageGroup1.Controls.Add(Me.Button1)
+        Me.AverageGroup1.Controls.Add(Me.Label10)
+        Me.AverageGroup1.Controls.Add(Me.code)
+        Me.AverageGroup1.Controls.Add(Me.Label6)
+        Me.AverageGroup1.Controls.Add(Me.Label5)
+        Me.AverageGroup1.Controls.Add(Me.ColorPic1)
+        Me.AverageGroup1.Controls.Add(Me.B1)
+        Me.AverageGroup1.Controls.Add(Me.G1)
+        Me.AverageGroup1.Controls.Add(Me.R1)
+        Me.AverageGroup1.Controls.Add(Me.Label4)
+        Me.AverageGroup1.Controls.Add(Me.Label3)
+        Me.AverageGroup1.Controls.Add(Me.Label2)
+        Me.AverageGroup1.Controls.Add(Me.GoRun1)
+        Me.AverageGroup1.Controls.Add(Me.FileOpen1)
+        Me.AverageGroup1.Controls.Add(Me.PathBox1)
+        Me.AverageGroup1.Controls.Add(Me.Label1)
+        Me.AverageGroup1.Controls.Add(Me.MainPic1)
+        Me.AverageGroup1.Location = New System.Drawing.Point(9, 5)
+        Me.AverageGroup1.Margin = New System.Windows.Forms.Padding(2)
+        Me.AverageGroup1.Name = "AverageGroup1"
+        Me.AverageGroup1.Padding = New System.Windows.Forms.Padding(2)
+        Me.AverageGroup1.Size = New System.Drawing.Size(342, 191)
+        Me.AverageGroup1.TabIndex = 0
+        Me.AverageGroup1.TabStop = False
+        Me.AverageGroup1.Text = "平均計算"
         '
         'Label12
         '
@@ -303,15 +303,15 @@ Partial Class Form1
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(359, 220)
         Me.Controls.Add(Me.StatusStrip1)
-        Me.Controls.Add(Me.Take1)
+        Me.Controls.Add(Me.AverageGroup1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Margin = New System.Windows.Forms.Padding(2)
         Me.MaximizeBox = False
         Me.Name = "Form1"
         Me.Text = "画像色平均計算ツール"
-        Me.Take1.ResumeLayout(False)
-        Me.Take1.PerformLayout()
+        Me.AverageGroup1.ResumeLayout(False)
+        Me.AverageGroup1.PerformLayout()
         CType(Me.ColorPic1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.MainPic1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.StatusStrip1.ResumeLayout(False)
@@ -320,7 +320,7 @@ Partial Class Form1
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents Take1 As System.Windows.Forms.GroupBox
+    Friend WithEvents AverageGroup1 As System.Windows.Forms.GroupBox
     Friend WithEvents MainPic1 As System.Windows.Forms.PictureBox
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents B1 As System.Windows.Forms.TextBox

@@ -17,10 +17,10 @@ Public Class Form1
     End Sub
 
     Private Sub GoRun1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoRun1.Click
-        Call Me.PicAB(PathBox1.Text)
+        Call Me.PicAverage(PathBox1.Text)
     End Sub
 
-    Private Sub PicAB(ByVal Pic As String)
+    Private Sub PicAverage(ByVal Pic As String)
         If Not System.IO.File.Exists(Pic) Then
             MsgBox("パスが無効です。", MsgBoxStyle.Critical, "Error")
             Return
@@ -71,7 +71,7 @@ Public Class Form1
     Private Sub Form1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         ' Only the first dropped file is used. A drop while a calculation runs is ignored.
         If Not BackgroundWorker.IsBusy AndAlso set_path(e.Data.GetData(DataFormats.FileDrop)(0)) Then
-            PicAB(PathBox1.Text)
+            PicAverage(PathBox1.Text)
         End If
     End Sub
 
@@ -86,7 +86,7 @@ Public Class Form1
         If Environment.GetCommandLineArgs.Count > 1 Then
             ' Index 0 is the executable path, so index 1 is the first user argument.
             If set_path(Environment.GetCommandLineArgs(1)) Then
-                PicAB(PathBox1.Text)
+                PicAverage(PathBox1.Text)
             End If
         End If
     End Sub
